@@ -130,11 +130,11 @@ Public Class mFrmH7630DK
         gobjCommDB.mstrPATH = gstrAPL_PATH
         If Not gobjCommDB.pfc共通開始(Nothing) Then
             MsgBox("プログラム開始できませんでした。強制終了いたします。")
-            Exit Sub
+            End
         End If
         If Not gobjCommDB.pfcDBOpen() Then
             MsgBox("データベースに接続できませんでした。強制終了いたします。")
-            Exit Sub
+            End
         End If
         ' The staff, store, point and lookup helpers all share this one connection.
         gobjTanto.mcnnMate = gobjCommDB.mcnnMate
