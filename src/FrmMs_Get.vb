@@ -52,6 +52,16 @@ Public Class FrmMs_Get
         Controls.Add(mlblCond1)
     End Sub
 
+    ''' <summary>
+    ''' The control that had the focus has it again before the caller goes on, so that its
+    ''' LostFocus follows when the caller moves the focus on (Mono hands it back only later).
+    ''' </summary>
+    Public Shadows Function ShowDialog() As DialogResult
+        Dim ctlFocus As Control = Application.OpenForms.Cast(Of Form)().LastOrDefault(Function(f) f.Visible And f IsNot Me)?.ActiveControl
+        ShowDialog = MyBase.ShowDialog()
+        ctlFocus?.Focus()
+    End Function
+
     ''' <summary>Each showing starts with no choice and a fresh list.</summary>
     Protected Overrides Sub OnVisibleChanged(ByVal e As EventArgs)
         If Visible Then

@@ -64,8 +64,8 @@ Namespace Global.NnsTextBox
             If NnsExitCheck Then
                 If Text = "" Then Text = NnsDefault
                 If Text = "" OrElse fncValue_Check() Then
+                    If NnsErrValue Then NnsErrValueSh = False
                     NnsErrValue = False
-                    NnsErrValueSh = False
                 Else
                     NnsErrValue = True
                     NnsErrValueSh = True

@@ -71,15 +71,23 @@ Module UI
     Public Sub Run(ByVal ParamArray steps() As Action)
         Dim queue As New Queue(Of Action)(steps)
         Dim failure As Exception = Nothing
+        Dim timer As Timer = Nothing
         Dim schedule As Action = Nothing
         schedule = Sub()
-                       Dim timer As New Timer With {.Interval = If(queue.Count = 0, 2000, 200)}
+                       timer = New Timer With {.Interval = If(queue.Count = 0, 2000, 200)}
                        AddHandler timer.Tick,
-                           Sub()
-                               timer.Stop()
+                           Sub(sender, e)
+                               CType(sender, Timer).Dispose()
                                If queue.Count = 0 Then
+                                   ' Left open: dialogs are cancelled one by one, then the program is ended.
                                    If failure Is Nothing Then failure = New Exception("the program did not end")
-                                   Application.Exit()
+                                   Dim dialog As Form = Application.OpenForms.Cast(Of Form)().LastOrDefault(Function(f) f.Visible And f.Modal)
+                                   If dialog Is Nothing Then
+                                       Application.Exit()
+                                   Else
+                                       schedule()
+                                       dialog.DialogResult = DialogResult.Cancel
+                                   End If
                                    Return
                                End If
                                Dim stepNow As Action = queue.Dequeue()
@@ -95,6 +103,7 @@ Module UI
                    End Sub
         schedule()
         mdlH7630DK.Main()
+        timer.Dispose()
         If failure IsNot Nothing Then Throw New Exception(failure.Message, failure)
     End Sub
 
