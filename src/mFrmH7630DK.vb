@@ -517,6 +517,7 @@ Public Class mFrmH7630DK
                         Else
                             MsgBox("パスワードが違います。担当者入力できません")
                             mblnERR_On = True
+                            CntHP.mcntHP_NAME(8) = glngIni担当者
                             Call subHome_Key_Down(0)
                         End If
                     End If

@@ -40,7 +40,7 @@ Public Class DialogTests
                 Press(Keys.Escape)
             End Sub,
             Sub()
-                Assert.Equal(1L, glngIni担当者)
+                Assert.Equal({"1", "山田 太郎"}, {Main().CntHP.mcntHP_NAME(8), Main().CntHP.mcntHP_NAME(9)})
                 Press(Keys.F1, shifted:=True)
             End Sub,
             PickStaff2,
