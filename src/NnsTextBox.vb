@@ -64,6 +64,8 @@ Namespace Global.NnsTextBox
             If NnsExitCheck Then
                 If Text = "" Then Text = NnsDefault
                 If Text = "" OrElse fncValue_Check() Then
+                    ' Only the refused box clears the shared flag: the box that had the focus
+                    ' for a moment before it was taken back passes its own check too.
                     If NnsErrValue Then NnsErrValueSh = False
                     NnsErrValue = False
                 Else

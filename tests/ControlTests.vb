@@ -26,7 +26,11 @@ Public Class ControlTests
     Public Sub Boxes_RefuseOutOfRangeAndFalseDates_FormatTheRest_AndF12WaitsForAFix()
         Prepare()
         Dim strMsg(3) As String
-        Run(Sub() Enter("0"),
+        Run(Sub()
+                Type("a0/")
+                Assert.Equal("0", Focused().Text)
+                Press(Keys.Enter)
+            End Sub,
             Sub() strMsg(0) = Answer(),
             Sub()
                 Assert.Equal("txtTenpo", Focused().Name)

@@ -26,6 +26,7 @@ Module UI
     ''' program's settings file.
     ''' </summary>
     Public Sub Prepare(ByVal ParamArray settings() As String)
+        NnsTextBox.NnsTextBox.NnsErrValueSh = False ' as in a new process
         Dim ini As New Xml.XmlDocument
         ini.Load(mstrShipped)
         Dim builder As New NpgsqlConnectionStringBuilder(ini.DocumentElement("Xmlオラクル").InnerText) With {.Database = "postgres", .Pooling = False}
@@ -82,10 +83,10 @@ Module UI
                                    ' Left open: dialogs are cancelled one by one, then the program is ended.
                                    If failure Is Nothing Then failure = New Exception("the program did not end")
                                    Dim dialog As Form = Application.OpenForms.Cast(Of Form)().LastOrDefault(Function(f) f.Visible And f.Modal)
+                                   schedule()
                                    If dialog Is Nothing Then
                                        Application.Exit()
                                    Else
-                                       schedule()
                                        dialog.DialogResult = DialogResult.Cancel
                                    End If
                                    Return
@@ -134,6 +135,13 @@ Module UI
         If shifted Then Send(&H100, Keys.ShiftKey)
         Send(&H100, key)
         If shifted Then Send(&H101, Keys.ShiftKey)
+    End Sub
+
+    ''' <summary>Characters typed into the focused control, as the keyboard sends them.</summary>
+    Public Sub Type(ByVal strText As String)
+        For Each chr As Char In strText
+            Send(&H102, AscW(chr))
+        Next
     End Sub
 
     Private Sub Send(ByVal intMsg As Integer, ByVal key As Keys)
