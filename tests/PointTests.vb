@@ -92,6 +92,30 @@ Public Class PointTests
     End Sub
 
     <Fact>
+    Public Sub F12_OnARecordAddedOrDeletedMeanwhile_ReportsTheFailure()
+        Prepare()
+        Sql(Store2)
+        Dim strMsg(1) As String
+        Run(Sub() Enter("3"),
+            Sub()
+                Sql("INSERT INTO pointmf (kaisya, kubn, tenpo, pointk) VALUES (1, 1, 3, 7)")
+                Press(Keys.F12)
+            End Sub,
+            Sub() Answer(DialogResult.Yes),
+            Sub() strMsg(0) = Answer(),
+            Sub() Enter("2"),
+            Sub()
+                Sql("DELETE FROM pointmf WHERE tenpo = 2")
+                Press(Keys.F12)
+            End Sub,
+            Sub() Answer(DialogResult.Yes),
+            Sub() strMsg(1) = Answer(),
+            Sub() Press(Keys.F1))
+        Assert.Equal({"店舗番号 : 3 の登録(削除)に失敗しました。", "店舗番号 : 2 の登録(削除)に失敗しました。"}, strMsg)
+        Assert.Equal("3 7", Sql("SELECT string_agg(tenpo || ' ' || pointk, ',') FROM pointmf"))
+    End Sub
+
+    <Fact>
     Public Sub ModeMismatch_IsRefused_AndTheStoreBoxCleared()
         Prepare()
         Sql(Store2)
