@@ -53,11 +53,14 @@ Public Class FrmMs_Get
     End Sub
 
     ''' <summary>
-    ''' The control that had the focus has it again before the caller goes on, so that its
-    ''' LostFocus follows when the caller moves the focus on (Mono hands it back only later).
+    ''' The caller's active control holds the focus as the list opens, so that its LostFocus comes
+    ''' when the list takes it (after a message box Mono leaves it without the focus), and has it
+    ''' again before the caller goes on, so that its LostFocus follows when the caller moves the
+    ''' focus on (Mono hands it back only later).
     ''' </summary>
     Public Shadows Function ShowDialog() As DialogResult
         Dim ctlFocus As Control = Application.OpenForms.Cast(Of Form)().LastOrDefault(Function(f) f.Visible And f IsNot Me)?.ActiveControl
+        ctlFocus?.Focus()
         ShowDialog = MyBase.ShowDialog()
         ctlFocus?.Focus()
     End Function

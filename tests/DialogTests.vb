@@ -23,7 +23,7 @@ Public Class DialogTests
     End Sub
 
     <Fact>
-    Public Sub StaffChange_AsksThePassword_RightOneTakesTheStaff_WrongOneIsRefused()
+    Public Sub StaffChange_AsksThePassword_WrongOneIsRefused_AndThePickFromTheListAgainAsksItToo()
         Prepare()
         Dim strMsg As String = Nothing
         Dim PickStaff2 = Sub()
@@ -37,13 +37,9 @@ Public Class DialogTests
             Sub()
                 Assert.Equal("パスワードが違います。担当者入力できません", strMsg)
                 Assert.Equal(14, Dialog(Of FrmMs_Get)().mintInMaster)
-                Press(Keys.Escape)
-            End Sub,
-            Sub()
                 Assert.Equal({"1", "山田 太郎"}, {Main().CntHP.mcntHP_NAME(8), Main().CntHP.mcntHP_NAME(9)})
-                Press(Keys.F1, shifted:=True)
+                PickStaff2()
             End Sub,
-            PickStaff2,
             Sub() Enter("1234"),
             Sub()
                 Assert.Equal({"2", "佐藤 花子"}, {Main().CntHP.mcntHP_NAME(8), Main().CntHP.mcntHP_NAME(9)})
