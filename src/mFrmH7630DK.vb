@@ -422,6 +422,7 @@ Public Class mFrmH7630DK
         ElseIf e = F設定 Then
             Dim FrmH7630DK設定 As New FrmH7630DK_設定()
             FrmH7630DK設定.ShowDialog()
+            FrmH7630DK設定.Dispose()
             FrmH7630DK設定 = Nothing
             CntFP.cntsubFP_Disp(1)
 
@@ -716,6 +717,7 @@ Public Class mFrmH7630DK
             End If
 
         End With
+        frmCal.Dispose()
         frmCal = Nothing
         Me.Refresh()
 
