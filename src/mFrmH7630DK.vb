@@ -484,37 +484,36 @@ Public Class mFrmH7630DK
         mconCONTROL.Focus()
 
     End Sub
-#Region "店舗"
+#Region "担当者"
     '------------------------------------------------------------------------------------------
     '   担当者取得
     '------------------------------------------------------------------------------------------
     Private Sub subTANTO_Get(ByVal blnCheck As Boolean)
-        ' lng店舗 holds the staff code read from header slot 8. mblnERR_On stays True unless
-        ' subTANTO_OK clears it.
-        Dim bln店舗存在チェック As Boolean
-        Dim lng店舗 As Long
+        ' mblnERR_On stays True unless subTANTO_OK clears it.
+        Dim bln担当者存在チェック As Boolean
+        Dim lng担当者 As Long
         mblnERR_On = True
         If mblnChk_Cancel = False Then
 
-            lng店舗 = CntHP.mcntHP_NAME(8)
+            lng担当者 = CntHP.mcntHP_NAME(8)
 
             With gobjTanto
                 .mintKAISYA = gintIni会社
-                .mlngCD = lng店舗
-                bln店舗存在チェック = .fncTANTO_Check()
+                .mlngCD = lng担当者
+                bln担当者存在チェック = .fncTANTO_Check()
             End With
 
-            If bln店舗存在チェック = True Then
+            If bln担当者存在チェック = True Then
                 If blnCheck = False Then
-                    subTANTO_OK(lng店舗)
+                    subTANTO_OK(lng担当者)
                 Else
                     ' With blnCheck True, a password is asked for unless the staff password is 0.
                     If gobjTanto.mintPassWord = 0 Then
-                        subTANTO_OK(lng店舗)
+                        subTANTO_OK(lng担当者)
                     Else
                         gobjPassWord.ShowDialog()
                         If gobjTanto.mintPassWord = gobjPassWord.mintPassWord Then
-                            subTANTO_OK(lng店舗)
+                            subTANTO_OK(lng担当者)
                         Else
                             MsgBox("パスワードが違います。担当者入力できません")
                             mblnERR_On = True
@@ -764,7 +763,7 @@ Public Class mFrmH7630DK
     ''' flag or an error value on the box suppresses the check.
     ''' </summary>
     Private Sub txtTenpo_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtTenpo.LostFocus
-        Dim lng店舗 As Integer
+        Dim int店舗 As Integer
         Dim bln店舗存在チェック As Boolean
         mconCONTROL = ActiveControl
         If mblnChk_Cancel = True Or txtTenpo.NnsErrValue = True Then
@@ -776,12 +775,11 @@ Public Class mFrmH7630DK
             mblnERR_On = True
         Else
 
-            ' lng店舗 is declared as Integer here.
-            lng店舗 = CInt(txtTenpo.Text)
+            int店舗 = CInt(txtTenpo.Text)
 
             With gobjTenpo
                 .mintKAISYA = gintIni会社
-                .mintCD = lng店舗
+                .mintCD = int店舗
                 bln店舗存在チェック = .fncTENPO_Check()
             End With
 
@@ -794,7 +792,7 @@ Public Class mFrmH7630DK
                     ' Point records are looked up with division 1. New and change write with the
                     ' same division.
                     .mintKUBN = 1
-                    .mintTENPO = lng店舗
+                    .mintTENPO = int店舗
                     Call .subPOINTMF_Clear_All()
                     '既に登録があるかどうか
                     Dim blnsonzai As Boolean
@@ -802,10 +800,10 @@ Public Class mFrmH7630DK
                     blnsonzai = .FncKYATYU_Read()
 
                     If blnsonzai = True Then
-                        Call subPOINTMF_Get(lng店舗)
+                        Call subPOINTMF_Get(int店舗)
                     Else
                         'ここは新規
-                        Call subPOINTMF_Noget(lng店舗)
+                        Call subPOINTMF_Noget(int店舗)
                     End If
                 End With
 
