@@ -409,7 +409,7 @@ Public Class mFrmH7630DK
             Else
                 ' The store code comes from txtTenpo, which stays disabled and unchanged after a
                 ' record has been loaded.
-                Call sub実行処理(CInt(CType(txtTenpo, TextBox).Text))
+                Call sub実行処理(CInt(txtTenpo.Text))
             End If
         ElseIf e = F担当 Then
 
@@ -1081,7 +1081,7 @@ Public Class mFrmH7630DK
 
             .mintKAISYA = gintIni会社
             .mintKUBN = 1
-            .mintTENPO = CType(txtTenpo, TextBox).Text
+            .mintTENPO = txtTenpo.Text
             Call subPOINTMF_ITEM_Set()
 
             Fnc新規登録処理 = .FncPOINTMF_新規()
@@ -1102,7 +1102,7 @@ Public Class mFrmH7630DK
 
             .mintKAISYA = gintIni会社
             .mintKUBN = 1
-            .mintTENPO = CType(txtTenpo, TextBox).Text
+            .mintTENPO = txtTenpo.Text
             Call subPOINTMF_ITEM_Set()
 
             Fnc変更処理 = .fncPOINTMF_変更()
@@ -1123,7 +1123,7 @@ Public Class mFrmH7630DK
             .mstrPGMID = gstrPGMID
 
             .mintKAISYA = gintIni会社
-            .mintTENPO = CType(txtTenpo, TextBox).Text
+            .mintTENPO = txtTenpo.Text
 
             Fnc削除処理 = .FncPOINTMF_Tenpo_削除()
         End With
