@@ -847,15 +847,13 @@ Public Class mFrmH7630DK
 
         Call sub処理区分画面設定()
 
-        ' Slots 1 and 3 to 9 are F終了, F中止, Fフリー, F新規, F変更, F削除 and F出力. This leaves cancel,
-        ' change, delete and execute enabled.
-        Fkey(1) = False
-        Fkey(3) = True
-        Fkey(5) = False
-        Fkey(6) = False
-        Fkey(7) = True
-        Fkey(8) = True
-        Fkey(9) = False
+        Fkey(F終了) = False
+        Fkey(F中止) = True
+        Fkey(Fフリー) = False
+        Fkey(F新規) = False
+        Fkey(F変更) = True
+        Fkey(F削除) = True
+        Fkey(F出力) = False
 
         Fkey(F検索) = False
         Fkey(F実行) = True
@@ -900,13 +898,13 @@ Public Class mFrmH7630DK
         mint処理区分 = 新規
         Call subPointMF_Data_Clear()
         Call sub処理区分画面設定()
-        Fkey(1) = False
-        Fkey(3) = True
-        Fkey(5) = False
-        Fkey(6) = False
-        Fkey(7) = False
-        Fkey(8) = False
-        Fkey(9) = False
+        Fkey(F終了) = False
+        Fkey(F中止) = True
+        Fkey(Fフリー) = False
+        Fkey(F新規) = False
+        Fkey(F変更) = False
+        Fkey(F削除) = False
+        Fkey(F出力) = False
 
         Fkey(F検索) = False
         Fkey(F実行) = True
@@ -962,13 +960,13 @@ Public Class mFrmH7630DK
         lblTenpoNM.Text = ""
         Call subPointMF_Data_Clear()
 
-        Fkey(1) = True
-        Fkey(3) = True
-        Fkey(5) = True
-        Fkey(6) = True
-        Fkey(7) = True
-        Fkey(8) = True
-        Fkey(9) = False
+        Fkey(F終了) = True
+        Fkey(F中止) = True
+        Fkey(Fフリー) = True
+        Fkey(F新規) = True
+        Fkey(F変更) = True
+        Fkey(F削除) = True
+        Fkey(F出力) = False
 
         Fkey(F検索) = False
         Fkey(F実行) = False
