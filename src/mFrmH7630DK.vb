@@ -300,13 +300,11 @@ Public Class mFrmH7630DK
             Return
         End If
 
-        ' Key codes 112 to 135 are F1 to F24, so subtracting 111 gives the slot number 1 to 24.
-        ' For example, F12 is 123, and 123 - 111 = 12 = F実行.
-        If e.KeyCode >= 112 And e.KeyCode <= 135 Then       ' 112=VK_F1 ... 135=VK_F24
+        If e.KeyCode >= Keys.F1 And e.KeyCode <= Keys.F24 Then
             '--------------------------------------------------------------------------
             'ファンクションキーチェック
             '--------------------------------------------------------------------------
-            CntFP.cntFkey_Down_Chk(e.KeyCode - 111)
+            CntFP.cntFkey_Down_Chk(e.KeyCode - Keys.F1 + 1)
             Return
         End If
 
