@@ -928,23 +928,21 @@ Public Class mFrmH7630DK
     ''' </summary>
     Private Sub subpointMF_内容表示()
         Dim WkPointMFData() As clsPOINTMF.mclsPointMF.Data
-        Dim intCnt As Integer
 
         WkPointMFData = gobjPointMF.mudtPOINTMF
-        intCnt = 0
-        txtEdateS.Text = Format(WkPointMFData(intCnt).intEDATES, "0000/00/00")
-        txtEDateE.Text = Format(WkPointMFData(intCnt).intEDATEE, "0000/00/00")
-        txtPTENSUK.Text = Format(WkPointMFData(intCnt).intPTENSUK, "#,##0")
-        txtPTENSUP.Text = Format(WkPointMFData(intCnt).intPTENSUP, "#,##0")
-        txtPBAISU.Text = Format(WkPointMFData(intCnt).intPBAISU, "#,##0")
-        txtPKASANK.Text = Format(WkPointMFData(intCnt).intPKASANK, "#,##0")
-        txtPKASANP.Text = Format(WkPointMFData(intCnt).intPKASANP, "#,##0")
-        txtTBAISUFLG.Text = Format(WkPointMFData(intCnt).intTBAISUFLG, "#,##0")
-        txtBAISUGEND.Text = Format(WkPointMFData(intCnt).intBAISUGEND, "#,##0")
-        txtHDATE.Text = Format(WkPointMFData(intCnt).intHDATE, "0000/00/00")
-        txtPOINTK.Text = Format(WkPointMFData(intCnt).intPOINTK, "#,##0")
-        txtPOINTP.Text = Format(WkPointMFData(intCnt).intPOINTP, "#,##0")
-        txtTBAISU.Text = Format(WkPointMFData(intCnt).intTBAISU, "#,##0")
+        txtEdateS.Text = Format(WkPointMFData(0).intEDATES, "0000/00/00")
+        txtEDateE.Text = Format(WkPointMFData(0).intEDATEE, "0000/00/00")
+        txtPTENSUK.Text = Format(WkPointMFData(0).intPTENSUK, "#,##0")
+        txtPTENSUP.Text = Format(WkPointMFData(0).intPTENSUP, "#,##0")
+        txtPBAISU.Text = Format(WkPointMFData(0).intPBAISU, "#,##0")
+        txtPKASANK.Text = Format(WkPointMFData(0).intPKASANK, "#,##0")
+        txtPKASANP.Text = Format(WkPointMFData(0).intPKASANP, "#,##0")
+        txtTBAISUFLG.Text = Format(WkPointMFData(0).intTBAISUFLG, "#,##0")
+        txtBAISUGEND.Text = Format(WkPointMFData(0).intBAISUGEND, "#,##0")
+        txtHDATE.Text = Format(WkPointMFData(0).intHDATE, "0000/00/00")
+        txtPOINTK.Text = Format(WkPointMFData(0).intPOINTK, "#,##0")
+        txtPOINTP.Text = Format(WkPointMFData(0).intPOINTP, "#,##0")
+        txtTBAISU.Text = Format(WkPointMFData(0).intTBAISU, "#,##0")
 
     End Sub
 
@@ -1132,27 +1130,25 @@ Public Class mFrmH7630DK
     ''' become integers, so "0000/00/00" is stored as 0.
     ''' </summary>
     Private Sub subPOINTMF_ITEM_Set()
-        Dim WkMaker() As clsPOINTMF.mclsPointMF.Data
-        Dim intCnt As Integer
+        Dim WkPointMFData() As clsPOINTMF.mclsPointMF.Data
 
-        WkMaker = gobjPointMF.mudtPOINTMF
+        WkPointMFData = gobjPointMF.mudtPOINTMF
 
-        intCnt = 0
-        WkMaker(intCnt).intEDATES = CInt(Replace(txtEdateS.Text, "/", ""))
-        WkMaker(intCnt).intEDATEE = CInt(Replace(txtEDateE.Text, "/", ""))
-        WkMaker(intCnt).intPTENSUK = txtPTENSUK.Text
-        WkMaker(intCnt).intPTENSUP = txtPTENSUP.Text
-        WkMaker(intCnt).intPBAISU = txtPBAISU.Text
-        WkMaker(intCnt).intPKASANK = txtPKASANK.Text
-        WkMaker(intCnt).intPKASANP = txtPKASANP.Text
-        WkMaker(intCnt).intTBAISUFLG = txtTBAISUFLG.Text
+        WkPointMFData(0).intEDATES = CInt(Replace(txtEdateS.Text, "/", ""))
+        WkPointMFData(0).intEDATEE = CInt(Replace(txtEDateE.Text, "/", ""))
+        WkPointMFData(0).intPTENSUK = txtPTENSUK.Text
+        WkPointMFData(0).intPTENSUP = txtPTENSUP.Text
+        WkPointMFData(0).intPBAISU = txtPBAISU.Text
+        WkPointMFData(0).intPKASANK = txtPKASANK.Text
+        WkPointMFData(0).intPKASANP = txtPKASANP.Text
+        WkPointMFData(0).intTBAISUFLG = txtTBAISUFLG.Text
 
-        WkMaker(intCnt).intBAISUGEND = txtBAISUGEND.Text
-        WkMaker(intCnt).intHDATE = CInt(Replace(txtHDATE.Text, "/", ""))
-        WkMaker(intCnt).intPOINTK = txtPOINTK.Text
+        WkPointMFData(0).intBAISUGEND = txtBAISUGEND.Text
+        WkPointMFData(0).intHDATE = CInt(Replace(txtHDATE.Text, "/", ""))
+        WkPointMFData(0).intPOINTK = txtPOINTK.Text
 
-        WkMaker(intCnt).intPOINTP = txtPOINTP.Text
-        WkMaker(intCnt).intTBAISU = txtTBAISU.Text
+        WkPointMFData(0).intPOINTP = txtPOINTP.Text
+        WkPointMFData(0).intTBAISU = txtTBAISU.Text
 
     End Sub
 
