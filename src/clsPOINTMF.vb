@@ -43,7 +43,7 @@ Namespace Global.clsPOINTMF
         '--------------------------------------------------------------------------------------
         '   読込
         '--------------------------------------------------------------------------------------
-        Public Function FncKYATYU_Read() As Boolean
+        Public Function FncPOINTMF_Read() As Boolean
             Try
                 Using cmd As New NpgsqlCommand("SELECT " & mstrColumns & " FROM pointmf WHERE kaisya = @kaisya AND kubn = @kubn AND tenpo = @tenpo", mcnnMate)
                     subKey_Set(cmd)

@@ -795,7 +795,7 @@ Public Class mFrmH7630DK
                     '既に登録があるかどうか
                     Dim blnsonzai As Boolean
                     '検索
-                    blnsonzai = .FncKYATYU_Read()
+                    blnsonzai = .FncPOINTMF_Read()
 
                     If blnsonzai = True Then
                         Call subPOINTMF_Get(int店舗)
