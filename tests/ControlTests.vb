@@ -1,4 +1,4 @@
-''' <summary>The input box and the key panel, through the form (issue: the form's three controls).</summary>
+''' <summary>The input box and the key panel, through the form.</summary>
 Public Class ControlTests
 
     <Fact>

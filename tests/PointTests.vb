@@ -1,4 +1,4 @@
-''' <summary>The point settings kept by store (issue: staff, store and point-master classes).</summary>
+''' <summary>The point settings kept by store.</summary>
 Public Class PointTests
 
     Const Store2 As String = "INSERT INTO pointmf (kaisya, kubn, tenpo, edates, edatee, ptensuk, ptensup, pbaisu, pkasank, pkasanp, tbaisuflg, baisugend, hdate, pointk, pointp, tbaisu) " &

@@ -1,4 +1,4 @@
-''' <summary>The program's start and end (issue: build, start, settings and database).</summary>
+''' <summary>The program's start and end.</summary>
 Public Class StartTests
 
     <Fact>
