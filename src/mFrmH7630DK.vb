@@ -635,7 +635,7 @@ Public Class mFrmH7630DK
     ''' The argument is overwritten at the Tag line below, so the focused box decides which date is
     ''' edited. Tag 23 is the event start, 24 the event end and 19 the change date.
     ''' </summary>
-    Private Sub subCalender_Syori(ByVal intTAg As Integer)
+    Private Sub subCalender_Syori(ByVal intTag As Integer)
         'カレンダ:display
         Dim frmCal As New FrmMCalendar.mFrmMCalendar()
 
@@ -654,9 +654,9 @@ Public Class mFrmH7630DK
             End Select
 
 
-            intTAg = Me.ActiveControl.Tag    'ALT+
+            intTag = Me.ActiveControl.Tag    'ALT+
 
-            Select Case intTAg
+            Select Case intTag
                 Case 23
 
                     ' Slashes are removed and the result is reformatted as "0000/00/00" before
@@ -691,7 +691,7 @@ Public Class mFrmH7630DK
             ' A chosen date is written back and focus jumps to the next field in order: start,
             ' end, event yen. For the change date it jumps to the regular yen field.
             If frmCal.mblnOutFlag = True Then
-                Select Case intTAg
+                Select Case intTag
 
                     Case 23
 
